@@ -262,7 +262,7 @@ Public Class Frm_cnt
             My.Settings.Filename = nazov_suboru
 
             ' My.Settings.File holds only the file name, the last segment of the path.
-            Dim subory() As String = nazov_suboru.Split("\")
+            Dim subory() As String = nazov_suboru.Split(Path.DirectorySeparatorChar)
             If Not IsNothing(subory) Then
                 My.Settings.File = subory(subory.Length - 1)
             End If
@@ -382,7 +382,7 @@ Public Class Frm_cnt
             Cursor = Cursors.WaitCursor
             My.Settings.Filename = nazov_suboru
 
-            Dim subory() As String = nazov_suboru.Split("\")
+            Dim subory() As String = nazov_suboru.Split(Path.DirectorySeparatorChar)
             If Not IsNothing(subory) Then
                 My.Settings.File = subory(subory.Length - 1)
             End If
@@ -427,8 +427,8 @@ Public Class Frm_cnt
 
 
         End If
-        ' Anchoring on the backslash limits the replacement to the start of the file name.
-        nazov_suboru = Replace(nazov_suboru, "\cnt", "\tmp")
+        ' Anchoring on the path separator limits the replacement to the start of the file name.
+        nazov_suboru = Replace(nazov_suboru, Path.DirectorySeparatorChar & "cnt", Path.DirectorySeparatorChar & "tmp")
         Vymazat_temp_subor(nazov_suboru)
 
         If vymazane = True Then

@@ -230,6 +230,8 @@ Public Class frm_hist
                                 If temp_zn >= "A" And temp_zn <= "X" Then skip = True Else skip = False
                             End If
                     End Select
+                    ' One position that fails rejects the whole text.
+                    If skip = False Then Exit For
                 Next
             End If
 
