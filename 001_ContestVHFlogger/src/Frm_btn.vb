@@ -305,7 +305,7 @@ Public Class Frm_btn
     End Sub
 
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
-        TextBox1.Text = TextBox1.Text & "<CALL>"
+        Vloz_udaj_textbox("<CALL>")
     End Sub
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         If Not CheckBox1.Checked Then

@@ -65,8 +65,8 @@ Public Class Frm_cnt
                     If Mid(My.Computer.FileSystem.GetName(subory_s_logmi(i)), 1, 3).ToLower = "cnt" Then
 
 
-                        ' The ByRef outputs are reused across files, so a file without QSO rows
-                        ' keeps the dates, frequency and callsign of the previous one.
+                        ' The ByRef outputs are reused across files. Vystup_preteky clears them first,
+                        ' so a file without QSO rows gets no dates of the previous one.
                         Vystup_preteky(subory_s_logmi(i), start_date, final_date, contest_name, freq, callsign, Kontrol_udaj)
                         x += 1
                         If IsNothing(preteky) Then
@@ -189,8 +189,9 @@ Public Class Frm_cnt
         Dim jendatum As Boolean = True
         Dim y As Integer = -1
 
-        ' The name stays "New contest" unless the header sets one.
+        ' The name stays "New contest" unless the header sets one, the rest empty unless rows set it.
         meno_preteku = "New contest"
+        start_date = "" : final_date = "" : freq = "" : callsign = "" : kontrol_udaj = ""
         If File.Exists(nazov_suboru) Then
             Dim file As Integer = FreeFile()
             FileOpen(file, nazov_suboru, OpenMode.Input)
@@ -387,8 +388,8 @@ Public Class Frm_cnt
                 My.Settings.File = subory(subory.Length - 1)
             End If
             Frm_main.Natiahni_subor(nazov_suboru)
-            ' Replace works on the whole path here, not just on the file name.
-            Dim nazov_suboru_tmp As String = Replace(nazov_suboru, "cnt", "tmp")
+            ' Only the file name is replaced, so a folder whose name holds "cnt" stays as it is.
+            Dim nazov_suboru_tmp As String = Path.Combine(Path.GetDirectoryName(nazov_suboru), Replace(Path.GetFileName(nazov_suboru), "cnt", "tmp"))
             Frm_main.Natiahni_temp_file(nazov_suboru_tmp)
             Cursor = Cursors.Default
 
@@ -427,8 +428,8 @@ Public Class Frm_cnt
 
 
         End If
-        ' Anchoring on the path separator limits the replacement to the start of the file name.
-        nazov_suboru = Replace(nazov_suboru, Path.DirectorySeparatorChar & "cnt", Path.DirectorySeparatorChar & "tmp")
+        ' Only the file name is replaced, so a folder whose name holds "cnt" stays as it is.
+        nazov_suboru = Path.Combine(Path.GetDirectoryName(nazov_suboru), Replace(Path.GetFileName(nazov_suboru), "cnt", "tmp"))
         Vymazat_temp_subor(nazov_suboru)
 
         If vymazane = True Then
@@ -549,7 +550,7 @@ Public Class Frm_cnt
     Private Sub Vymazat_temp_subor(ByVal nazov_suboru As String)
 
         Dim adresar_s_hlasmi As String = pracovny_adresar + "\Voice_files"
-        Dim adresar_s_logmi As String = adresar_s_hlasmi
+        Dim adresar_s_logmi As String = ""
         Dim kontrol_data As String
         Dim kontrol_time As String
         Dim time As String
@@ -600,8 +601,8 @@ Public Class Frm_cnt
                 End If
             End While
             FileClose(freq)
-            ' Only the last folder visited in the loop is checked. Directory.Delete without
-            ' recursion needs an empty folder.
+            ' Only the last folder visited in the loop is checked, and none when no row names one.
+            ' Directory.Delete without recursion needs an empty folder.
             If System.IO.Directory.Exists(adresar_s_logmi) Then
 
                 Dim p() As String = System.IO.Directory.GetFiles(adresar_s_logmi)

@@ -40,9 +40,10 @@ Public Class frm_hist
     End Sub
 
     Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
-        ' Callsign and locator filters exclude each other. Clearing a non-empty TextBox2 fires its
-        ' handler, which rebuilds the list before this one rebuilds it again.
-        TextBox2.Text = ""
+        ' Callsign and locator filters exclude each other. Text here clears a non-empty TextBox2,
+        ' whose handler, its own text now empty, keeps this text and rebuilds the list before this
+        ' one rebuilds it again.
+        If TextBox1.Text <> "" Then TextBox2.Text = ""
         ' An empty callsign with a chosen country still filters. InStr with an empty search string
         ' returns 1, so every callsign matches and only the country test applies.
         If TextBox1.Text.Length > 0 Or Not ComboBox1.Text = "" Then
@@ -114,9 +115,10 @@ Public Class frm_hist
     End Sub
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
 
-        ' Clearing the callsign text fires its handler too, and the list is then rebuilt by
-        ' country alone.
+        ' Clearing the callsign and locator texts fires their handlers too, and the list is then
+        ' rebuilt by country alone.
         TextBox1.Text = ""
+        TextBox2.Text = ""
         ListView1.Items.Clear()
         ListView1.Sorting = SortOrder.None
         If Not IsNothing(List_of_locators) Then
@@ -146,7 +148,7 @@ Public Class frm_hist
     End Sub
 
     Private Sub TextBox2_TextChanged(sender As Object, e As EventArgs) Handles TextBox2.TextChanged
-        TextBox1.Text = ""
+        If TextBox2.Text <> "" Then TextBox1.Text = ""
         If TextBox2.Text.Length > 0 Or Not ComboBox1.Text = "" Then
             ListView1.Items.Clear()
             ListView1.Sorting = SortOrder.None
@@ -245,9 +247,10 @@ Public Class frm_hist
             If e.KeyChar = vbCr Or e.KeyChar = " " Then
                 If e.KeyChar = " " Then e.KeyChar = Chr(3)
             Else
-                ' With all 6 characters selected, the text is cleared and the original key kept,
-                ' so typing replaces the locator instead of being blocked by the length rule.
-                If TextBox2.SelectionLength = 6 Then
+                ' With all 6 characters selected, a letter that can start a locator clears the text
+                ' and is kept, so typing replaces the locator instead of being blocked by the length
+                ' rule.
+                If TextBox2.SelectionLength = 6 And temp_znak >= "A" And temp_znak <= "Z" Then
                     TextBox2.Text = ""
                     e.KeyChar = temp_znak
                 End If

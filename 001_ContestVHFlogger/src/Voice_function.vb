@@ -23,7 +23,7 @@ Module Voice_function
             If System.IO.File.Exists(files(i)) = False Then Exit Sub
 
             offset = FreeFile()
-            dlzka = CInt(FileLen(files(i)) - 1)
+            dlzka = CInt(FileLen(files(i)))
             FileOpen(offset, files(i), OpenMode.Binary, OpenAccess.Read)
 
             Dim prijate_data As String = New String(" ", dlzka)
@@ -48,7 +48,7 @@ Module Voice_function
         'Kratenie na cas_dlzka
         If cas_dlzka > 0 Then
             If cas_dlzka * 10000 < datove_data.Length Then
-                datove_data = Strings.Mid(datove_data, datove_data.Length - cas_dlzka * 10000)
+                datove_data = Strings.Mid(datove_data, datove_data.Length - cas_dlzka * 10000 + 1)
             End If
         End If
         Dim wav_hlavicka As Byte() = System.Text.Encoding.Default.GetBytes(hlavicka)
@@ -58,7 +58,7 @@ Module Voice_function
         Dim Byte_dlzky_celkovy_subor() As Byte = Nothing
         Dim Byte_dlzky_data_subor() As Byte = Nothing
         Dim index As Integer
-        hexaCounter(dlzka_data, Byte_dlzky_celkovy_subor)
+        hexaCounter(dlzka_data - 8, Byte_dlzky_celkovy_subor)
         hexaCounter(dlzka_data - 44, Byte_dlzky_data_subor)
 
         ' Without a 44-byte header nothing is written and only a log line is added.

@@ -57,15 +57,9 @@ Public Class ButtonTests
         Dim zvuky As String = Path.Combine(adresar, "Sound_files")
         Directory.CreateDirectory(zvuky)
         ' A second of silence, 8-bit mono at 11025 Hz.
-        Dim klip As New List(Of Byte)(Text.Encoding.ASCII.GetBytes("RIFF"))
-        klip.AddRange(BitConverter.GetBytes(11025 + 36))
-        klip.AddRange(Text.Encoding.ASCII.GetBytes("WAVEfmt "))
-        klip.AddRange({16, 0, 0, 0, 1, 0, 1, 0, &H11, &H2B, 0, 0, &H11, &H2B, 0, 0, 1, 0, 8, 0})
-        klip.AddRange(Text.Encoding.ASCII.GetBytes("data"))
-        klip.AddRange(BitConverter.GetBytes(11025))
-        klip.AddRange(Enumerable.Repeat(CByte(128), 11025))
+        Dim klip() As Byte = Wav(Enumerable.Repeat(CByte(128), 11025).ToArray)
         For Each meno As String In {"MSG1.wav", "MSG2.wav", "notes.wav"}
-            File.WriteAllBytes(Path.Combine(zvuky, meno), klip.ToArray)
+            File.WriteAllBytes(Path.Combine(zvuky, meno), klip)
         Next
         Dim okno As Frm_main = Spustit()
         Dim btn As Frm_btn = Editor(okno.F2ToolStripMenuItem)
@@ -75,7 +69,7 @@ Public Class ButtonTests
         File.Delete("/tmp/contestvhf-sound.raw")
         btn.Button3.PerformClick()
         Assert.True(okno.ProgressBar1.Visible)
-        Assert.Equal(klip.Count, dlzka_suboru_prehravanie)
+        Assert.Equal(klip.Length, dlzka_suboru_prehravanie)
         Dim najviac As Integer = 0
         Dim koniec As Date = Now.AddSeconds(4)
         While okno.ProgressBar1.Visible And Now < koniec

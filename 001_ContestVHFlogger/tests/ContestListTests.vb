@@ -123,6 +123,20 @@ Public Class ContestListTests
         Assert.False(Directory.Exists(hlasy))
         Assert.NotEqual(log, Nastavenia.Filename)
         Assert.True(File.Exists(Nastavenia.Filename))
+
+        ' A temp file without recordings, while Voice_files holds another day's folder.
+        Dim prazdny As String = Zapisat_log("cnt20260607100000.txt", "Empty", Qso("07.06.2026", "10:00", "OK2A", "JN89AA"))
+        File.WriteAllText(adresar_logov & "\tmp20260607100000.txt", "")
+        Directory.CreateDirectory(hlasy)
+        File.WriteAllText(nahravky(0), "RIFF")
+        zoznam = Otvorit_zoznam(Spustit(), "2026")
+        zoznam.ListView1.Items.Cast(Of ListViewItem).First(Function(r) r.Text = "Empty").Selected = True
+        Odpovedat(DialogResult.OK, DialogResult.OK, DialogResult.OK)
+        zoznam.Button2.PerformClick()
+        Assert.Equal(vyrazy(123), spravy.Last)
+        Assert.False(File.Exists(prazdny))
+        Assert.False(File.Exists(adresar_logov & "\tmp20260607100000.txt"))
+        Assert.True(File.Exists(nahravky(0)))
     End Sub
 
     <Fact>
@@ -174,7 +188,7 @@ Public Class ContestListTests
         Dim bez_hlavicky As String = Path.Combine(adresar_logov, "cnt20260909100000.txt")
         File.WriteAllLines(bez_hlavicky, {"Date" & vbTab & "Time"})
         zoznam.Vystup_preteky(bez_hlavicky, zaciatok, koniec, nazov, frekvencia, znacka, kontrola)
-        Assert.Equal("New contest", nazov)
+        Assert.Equal({"", "", "New contest", "", "", ""}, {zaciatok, koniec, nazov, frekvencia, znacka, kontrola})
 
         Dim okno As Frm_main = Spustit()
         okno.Natiahni_subor(slovensky)

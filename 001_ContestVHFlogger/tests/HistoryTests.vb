@@ -38,9 +38,16 @@ Public Class HistoryTests
         Assert.Equal(5, Znacky(historia).Length)
         historia.TextBox2.Text = "JO"
         Assert.Equal({"DL1XYZ", "DK5AB"}, Znacky(historia))
-        historia.TextBox2.Text = ""
+        ' Typing in one box clears the other and keeps what was typed.
+        historia.TextBox1.Text = "D"
+        Assert.Equal({"D", ""}, {historia.TextBox1.Text, historia.TextBox2.Text})
+        Assert.Equal({"DL1XYZ", "DK5AB"}, Znacky(historia))
+        historia.TextBox2.Text = "J"
+        Assert.Equal({"", "J"}, {historia.TextBox1.Text, historia.TextBox2.Text})
 
+        ' A country clears the locator filter too, as the list is then by country alone.
         historia.ComboBox1.SelectedItem = "Czech Republic"
+        Assert.Equal("", historia.TextBox2.Text)
         Assert.Equal({"OK1ABC", "OK2QQ"}, Znacky(historia))
         historia.TextBox1.Text = "OK2"
         Assert.Equal({"OK2QQ"}, Znacky(historia))

@@ -70,6 +70,20 @@ Friend Module Pomocnik
     End Function
 
     ''' <summary>
+    ''' A WAV file of 8-bit mono samples at 11025 Hz.
+    ''' </summary>
+    Public Function Wav(ByVal data() As Byte) As Byte()
+        Dim subor As New List(Of Byte)(Text.Encoding.ASCII.GetBytes("RIFF"))
+        subor.AddRange(BitConverter.GetBytes(data.Length + 36))
+        subor.AddRange(Text.Encoding.ASCII.GetBytes("WAVEfmt "))
+        subor.AddRange({16, 0, 0, 0, 1, 0, 1, 0, &H11, &H2B, 0, 0, &H11, &H2B, 0, 0, 1, 0, 8, 0})
+        subor.AddRange(Text.Encoding.ASCII.GetBytes("data"))
+        subor.AddRange(BitConverter.GetBytes(data.Length))
+        subor.AddRange(data)
+        Return subor.ToArray
+    End Function
+
+    ''' <summary>
     ''' Makes a log the open one, as the settings hold it between runs.
     ''' </summary>
     Public Sub Otvoreny_log(ByVal cesta As String)

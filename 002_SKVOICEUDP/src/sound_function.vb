@@ -409,24 +409,25 @@ err_handler:
                 FileOpen(FileNumber, files(n), OpenMode.Binary, _
                 OpenAccess.Read, OpenShare.Default) ' Open file.
                 temp_string = ""
+                data_s = New String(" ", LOF(FileNumber))
                 Do While Not EOF(FileNumber) ' Loop until end of file.
-                    Input(FileNumber, data_s)
+                    FileGet(FileNumber, data_s)
                     temp_string = temp_string & data_s
                 Loop
                 FileClose(FileNumber) ' Close file.
                 Application.DoEvents()
                 If prvy_length = False Then
                     prvy_length = True
-                    ' The header is taken only from the first existing file; characters 6-8 and
-                    ' 42-44 are left out and rewritten at 404.
-                    header_fix(0) = Mid(temp_string, 1, 5)
-                    header_fix(1) = Mid(temp_string, 9, 33)
+                    ' The header is taken only from the first existing file; its size fields,
+                    ' characters 5-8 and 41-44, are left out and rewritten below.
+                    header_fix(0) = Mid(temp_string, 1, 4)
+                    header_fix(1) = Mid(temp_string, 9, 32)
                 End If
-                ' Characters 42-44 are read as a 24-bit count, low byte first: 0x10 0x00 0x01
+                ' Characters 41-43 are read as a 24-bit count, low byte first: 0x10 0x00 0x01
                 ' gives 16 + 0 + 65536 = 65552.
-                length_data(0) = Dec(Prevod_hexa(Mid(temp_string, 42, 1)))
-                length_data(1) = Dec(Prevod_hexa(Mid(temp_string, 43, 1))) * 256
-                length_data(2) = Dec(Prevod_hexa(Mid(temp_string, 44, 1))) * 256 * 256
+                length_data(0) = Dec(Prevod_hexa(Mid(temp_string, 41, 1)))
+                length_data(1) = Dec(Prevod_hexa(Mid(temp_string, 42, 1))) * 256
+                length_data(2) = Dec(Prevod_hexa(Mid(temp_string, 43, 1))) * 256 * 256
                 length_files_all = length_files_all + length_data(2) + length_data(1) + length_data(0)
                 ' Everything from character 45 on is appended as data, after a 44-byte header.
                 temp_string = Mid(temp_string, 45)
@@ -435,16 +436,16 @@ err_handler:
         Next n
 
         If prvy_length = True Then
-            ' The total is kept as six hex digits, the low 24 bits. For example, 70000 becomes
-            ' "011170", then the characters 0x01 0x11 0x70, and after Back_right the little-endian
-            ' 0x70 0x11 0x01.
-            temp_string = "000000" & Hex(length_files_all)
-            temp_string = Right(temp_string, 6)
+            ' The total is kept as eight hex digits. For example, 70000 becomes "00011170", then
+            ' the characters 0x00 0x01 0x11 0x70, and after Back_right the little-endian
+            ' 0x70 0x11 0x01 0x00.
+            temp_string = "00000000" & Hex(length_files_all)
+            temp_string = Right(temp_string, 8)
             temp_string = Prevod_chr(temp_string)
             temp_string = Back_right(temp_string)
-            ' The same 3-character length fills the gaps left at characters 6-8 and 42-44 of the
-            ' first file's header.
-            final_s_string = header_fix(0) & temp_string & header_fix(1) & temp_string & final_s_string
+            ' The length fills characters 41-44 of the first file's header, and the length plus the
+            ' 36 header bytes after the RIFF size fills characters 5-8.
+            final_s_string = header_fix(0) & Back_right(Prevod_chr(Right("00000000" & Hex(length_files_all + 36), 8))) & header_fix(1) & temp_string & final_s_string
         End If
 
 
@@ -456,7 +457,11 @@ err_handler:
             FilePut(FileNumber, final_s_string) ' Create file.
             Log_result = True
             FileClose(FileNumber) ' Close file.
-10:         On Error GoTo 0
+10:         On Error GoTo -1
+            ' A failed write skips the FileClose above; closing here lets the Kill below delete it.
+            On Error Resume Next
+            FileClose(FileNumber)
+            On Error GoTo 0
         End If
 
         'vymaz ak je subor
