@@ -501,18 +501,18 @@ Public Class Frm_cnt
         If File.Exists(nazov_suboru) Then
 
 
-            Dim freq As Integer = FreeFile()
+            Dim subor As Integer = FreeFile()
             Dim line As Integer = -1
             Dim dal_zaznam_output As String
             Dim parametre_zaznam_output_Array() As String
             velky_stvorec = Nothing
             DXCC_code = Nothing
             Dim riadok As Integer = -1
-            FileOpen(freq, nazov_suboru, OpenMode.Input, OpenAccess.Read)
+            FileOpen(subor, nazov_suboru, OpenMode.Input, OpenAccess.Read)
 
 
-            While Not EOF(freq)
-                dal_zaznam_output = LineInput(freq)
+            While Not EOF(subor)
+                dal_zaznam_output = LineInput(subor)
 
 
                 parametre_zaznam_output_Array = dal_zaznam_output.Split(Chr(9))
@@ -537,7 +537,7 @@ Public Class Frm_cnt
             End While
 
             ' The file must be closed before File.Delete, otherwise it is still held open.
-            FileClose(freq)
+            FileClose(subor)
             File.Delete(nazov_suboru)
             vymazane = True
         End If
@@ -561,13 +561,13 @@ Public Class Frm_cnt
         If File.Exists(nazov_suboru) Then
 
 
-            Dim freq As Integer = FreeFile()
+            Dim subor As Integer = FreeFile()
 
-            FileOpen(freq, nazov_suboru, OpenMode.Input, OpenAccess.Read)
+            FileOpen(subor, nazov_suboru, OpenMode.Input, OpenAccess.Read)
 
-            While Not EOF(freq)
+            While Not EOF(subor)
 
-                Dim dal_zaznam_output As String = LineInput(freq)
+                Dim dal_zaznam_output As String = LineInput(subor)
 
                 Dim parametre_zaznam_output_Array() As String = dal_zaznam_output.Split(Chr(9))
                 ' Only rows with exactly 8 fields name a recording.
@@ -600,7 +600,7 @@ Public Class Frm_cnt
                     End If
                 End If
             End While
-            FileClose(freq)
+            FileClose(subor)
             ' Only the last folder visited in the loop is checked, and none when no row names one.
             ' Directory.Delete without recursion needs an empty folder.
             If System.IO.Directory.Exists(adresar_s_logmi) Then

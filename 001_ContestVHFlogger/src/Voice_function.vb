@@ -8,7 +8,7 @@ Module Voice_function
         ' Joins WAV files into final_file, keeping one 44-byte header and rewriting its two size
         ' fields.
         Dim i, pocet_suborov As Integer
-        Dim offset As Integer = 0
+        Dim subor As Integer = 0
         Dim dlzka As Integer = -1
         Dim datove_data As String = ""
         Dim hlavicka As String = ""
@@ -22,16 +22,16 @@ Module Voice_function
         For i = 0 To pocet_suborov
             If System.IO.File.Exists(files(i)) = False Then Exit Sub
 
-            offset = FreeFile()
+            subor = FreeFile()
             dlzka = CInt(FileLen(files(i)))
-            FileOpen(offset, files(i), OpenMode.Binary, OpenAccess.Read)
+            FileOpen(subor, files(i), OpenMode.Binary, OpenAccess.Read)
 
             Dim prijate_data As String = New String(" ", dlzka)
-            FileGet(offset, prijate_data)
+            FileGet(subor, prijate_data)
             ' One non-RIFF file aborts the whole join. Data already gathered is dropped and
             ' nothing is written.
             If Strings.Mid(prijate_data, 1, 4) = "RIFF" = False Then
-                FileClose(offset)
+                FileClose(subor)
                 Log_result = False
                 Frm_main.ListBox3.Items.Add(Strings.Mid(prijate_data, 1, 4))
                 Exit Sub
@@ -43,7 +43,7 @@ Module Voice_function
             'nezapocitavam hlavicku do zapisu
             prijate_data = Strings.Mid(prijate_data, 45)
             datove_data = datove_data & prijate_data
-            FileClose(offset)
+            FileClose(subor)
         Next
         'Kratenie na cas_dlzka
         If cas_dlzka > 0 Then
@@ -93,13 +93,13 @@ Module Voice_function
             hlavicka = System.Text.Encoding.Default.GetString(wav_hlavicka)
             datove_data = hlavicka & datove_data
 
-            offset = FreeFile()
+            subor = FreeFile()
             ' The old output is deleted first, because a binary write over a longer file would
             ' leave that file's old tail after the new data.
             If System.IO.File.Exists(final_file) Then System.IO.File.Delete(final_file)
-            FileOpen(offset, final_file, OpenMode.Binary, OpenAccess.Write)
-            FilePut(offset, datove_data)
-            FileClose(offset)
+            FileOpen(subor, final_file, OpenMode.Binary, OpenAccess.Write)
+            FilePut(subor, datove_data)
+            FileClose(subor)
             Log_result = True
         Else
             frm_tst.TextBox1.Text = frm_tst.TextBox1.Text & Now.ToUniversalTime.ToString() & " " & wav_hlavicka.Length.ToString() & ":x:" & files.Count.ToString() & " " & files(0) & vbCrLf
