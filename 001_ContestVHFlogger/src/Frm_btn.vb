@@ -80,8 +80,8 @@ Public Class Frm_btn
                 vysledok = MsgBox(vyrazy(151), MsgBoxStyle.Question + vbOKCancel, vyrazy(103))
             End If
         End If
-        ' 2 is the Cancel result of vbOKCancel. The tag and the file are changed only after OK.
-        If vysledok = 2 Then Exit Sub
+        ' The tag and the file are changed only after OK.
+        If vysledok = MsgBoxResult.Cancel Then Exit Sub
 
         Vybrane_tlacidlo.Tag = udaje
         Zapisat_tlacidla_CW()
@@ -167,7 +167,7 @@ Public Class Frm_btn
         FileClose(subor)
     End Sub
     Private Sub Frm_btn_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim subor, br As String
+        Dim adresar, meno As String
         Dim subory As String()
         Dim pocet, i As Int32
 
@@ -194,18 +194,18 @@ Public Class Frm_btn
             CheckBox1.Text = vyrazy(85)
             TextBox1.ReadOnly = True
         End If
-        subor = pracovny_adresar & "\Sound_files"
-        If IO.Directory.Exists(subor) Then
-            subory = IO.Directory.GetFiles(subor)
+        adresar = pracovny_adresar & "\Sound_files"
+        If IO.Directory.Exists(adresar) Then
+            subory = IO.Directory.GetFiles(adresar)
             If Not IsNothing(subory) Then
                 pocet = subory.Count
                 For i = 0 To (pocet - 1)
-                    br = My.Computer.FileSystem.GetName(subory(i)).ToUpper
+                    meno = My.Computer.FileSystem.GetName(subory(i)).ToUpper
                     ' Only files whose name contains both MSG and .WAV are listed. The name is
                     ' upper-cased, so the binary Replace of ".WAV" matches.
-                    If InStr(br, "MSG", vbTextCompare) > 0 And InStr(br, ".WAV", vbTextCompare) > 0 Then
-                        br = Replace(br, ".WAV", "", , , vbBinaryCompare)
-                        ComboBox1.Items.Add(br)
+                    If InStr(meno, "MSG", vbTextCompare) > 0 And InStr(meno, ".WAV", vbTextCompare) > 0 Then
+                        meno = Replace(meno, ".WAV", "", , , vbBinaryCompare)
+                        ComboBox1.Items.Add(meno)
                     End If
                 Next
             End If
@@ -241,15 +241,15 @@ Public Class Frm_btn
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Dim subor As String
+        Dim adresar As String
         Dim cesta As String
 
-        subor = pracovny_adresar & "\Sound_files"
+        adresar = pracovny_adresar & "\Sound_files"
         If ComboBox1.Text = "" Then Exit Sub
         cesta = ComboBox1.Text
         ' The stored name is upper case and ".wav" is lower case. This relies on file names not
         ' being case sensitive.
-        cesta = subor + "\" + cesta + ".wav"
+        cesta = adresar + "\" + cesta + ".wav"
         If IO.File.Exists(cesta) Then
             ' These values are shared with the main form. The file length in bytes and the reset
             ' counter drive its progress bar.
@@ -279,7 +279,7 @@ Public Class Frm_btn
         ' existing text.
         If ComboBox1.Text <> "" Then
             vysledok = MsgBox(vyrazy(154), MsgBoxStyle.Question + vbOKCancel, vyrazy(103))
-            If vysledok = 2 Then Exit Sub
+            If vysledok = MsgBoxResult.Cancel Then Exit Sub
             If TextBox1.Text = "" Then
                 TextBox1.Text = ComboBox1.Text
             Else
