@@ -20,18 +20,17 @@ Public Class frm_hist
                 ' after the list is filtered.
                 ListView1.Items(x).Tag = j
 
-                Dim temp_string() As String = {}
-                temp_string = Frm_main.Najst_DXCC(List_of_locators(j).Callsign)
+                Dim dxcc_entity() As String = Frm_main.Najst_DXCC(List_of_locators(j).Callsign)
                 Dim skip As Boolean = False
                 For k = 0 To ComboBox1.Items.Count - 1
                     ' Element 1 of the Najst_DXCC result is the value listed and compared in
                     ' ComboBox1. The linear search keeps each value once.
-                    If ComboBox1.Items(k) = temp_string(1) Then
+                    If ComboBox1.Items(k) = dxcc_entity(1) Then
                         skip = True
                         Exit For
                     End If
                 Next
-                If skip = False Then ComboBox1.Items.Add(temp_string(1))
+                If skip = False Then ComboBox1.Items.Add(dxcc_entity(1))
 
             Next
 
@@ -51,17 +50,15 @@ Public Class frm_hist
             ListView1.Sorting = SortOrder.None
             If Not IsNothing(List_of_locators) Then
                 For j = 0 To List_of_locators.Count - 1
-                    ' Here skip means "keep". It is True when no country is chosen or the entry's
-                    ' country matches.
-                    Dim skip As Boolean = False
+                    ' True when no country is chosen or the entry's country matches.
+                    Dim country_ok As Boolean = False
                     If Not ComboBox1.Text = "" Then
-                        Dim temp_string() As String = {}
-                        temp_string = Frm_main.Najst_DXCC(List_of_locators(j).Callsign)
-                        If temp_string(1) = ComboBox1.Text Then skip = True
+                        Dim dxcc_entity() As String = Frm_main.Najst_DXCC(List_of_locators(j).Callsign)
+                        If dxcc_entity(1) = ComboBox1.Text Then country_ok = True
                     Else
-                        skip = True
+                        country_ok = True
                     End If
-                    If (InStr(List_of_locators(j).Callsign, TextBox1.Text, CompareMethod.Text) > 0) And skip Then
+                    If (InStr(List_of_locators(j).Callsign, TextBox1.Text, CompareMethod.Text) > 0) And country_ok Then
                         ListView1.Items.Add(List_of_locators(j).Callsign)
                         Dim x = ListView1.Items.Count - 1
                         ListView1.Items(x).SubItems.Add(List_of_locators(j).You_Locator)
@@ -89,17 +86,17 @@ Public Class frm_hist
 
     End Sub
     Private Sub TextBox1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox1.KeyPress
-        Dim skip As Boolean = False
+        Dim allowed As Boolean = False
         ' Accepts ASCII digits (48–57), lower case (97–122) and upper case (65–90). The next line
-        ' adds space, "/", Enter and Backspace (8).
-        If Asc(e.KeyChar) >= 48 And Asc(e.KeyChar) <= 57 Then skip = True
-        If Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then skip = True
-        If Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then skip = True
-        If e.KeyChar = " " Or e.KeyChar = "/" Or e.KeyChar = " " Or e.KeyChar = Chr(13) Or Asc(e.KeyChar) = 8 Then skip = True
+        ' adds space, "/", Enter and Backspace.
+        If Asc(e.KeyChar) >= 48 And Asc(e.KeyChar) <= 57 Then allowed = True
+        If Asc(e.KeyChar) >= 97 And Asc(e.KeyChar) <= 122 Then allowed = True
+        If Asc(e.KeyChar) >= 65 And Asc(e.KeyChar) <= 90 Then allowed = True
+        If e.KeyChar = " " Or e.KeyChar = "/" Or e.KeyChar = vbCr Or e.KeyChar = vbBack Then allowed = True
 
         ' A rejected key is swapped for the control character Chr(3), so it is not inserted as
         ' text.
-        If skip = False Then e.KeyChar = Chr(3)
+        If allowed = False Then e.KeyChar = Chr(3)
         ' A space is swapped out at every length, so it never reaches the callsign text.
         If TextBox1.Text.Length = 0 Then
             If e.KeyChar = " " Then e.KeyChar = Chr(3)
@@ -107,7 +104,7 @@ Public Class frm_hist
             If TextBox1.Text.Length < 3 Then
                 If e.KeyChar = " " Then e.KeyChar = Chr(3)
             Else
-                If e.KeyChar = Chr(13) Or e.KeyChar = " " Then
+                If e.KeyChar = vbCr Or e.KeyChar = " " Then
                     If e.KeyChar = " " Then e.KeyChar = Chr(3)
                 End If
             End If
@@ -123,16 +120,15 @@ Public Class frm_hist
         ListView1.Sorting = SortOrder.None
         If Not IsNothing(List_of_locators) Then
             For j = 0 To List_of_locators.Count - 1
-                Dim skip As Boolean = False
-                Dim temp_string() As String = {}
-                temp_string = Frm_main.Najst_DXCC(List_of_locators(j).Callsign)
+                Dim country_ok As Boolean = False
+                Dim dxcc_entity() As String = Frm_main.Najst_DXCC(List_of_locators(j).Callsign)
                 If ComboBox1.Text = "" Then
-                    skip = True
+                    country_ok = True
                 Else
-                    If temp_string(1) = ComboBox1.Text Then skip = True
+                    If dxcc_entity(1) = ComboBox1.Text Then country_ok = True
                 End If
 
-                If skip = True Then
+                If country_ok = True Then
                     ListView1.Items.Add(List_of_locators(j).Callsign)
                     Dim x = ListView1.Items.Count - 1
                     ListView1.Items(x).SubItems.Add(List_of_locators(j).You_Locator)
@@ -154,15 +150,14 @@ Public Class frm_hist
             ListView1.Sorting = SortOrder.None
             If Not IsNothing(List_of_locators) Then
                 For j = 0 To List_of_locators.Count - 1
-                    Dim skip As Boolean = False
+                    Dim country_ok As Boolean = False
                     If Not ComboBox1.Text = "" Then
-                        Dim temp_string() As String = {}
-                        temp_string = Frm_main.Najst_DXCC(List_of_locators(j).Callsign)
-                        If temp_string(1) = ComboBox1.Text Then skip = True
+                        Dim dxcc_entity() As String = Frm_main.Najst_DXCC(List_of_locators(j).Callsign)
+                        If dxcc_entity(1) = ComboBox1.Text Then country_ok = True
                     Else
-                        skip = True
+                        country_ok = True
                     End If
-                    If (InStr(List_of_locators(j).You_Locator, TextBox2.Text, CompareMethod.Text) > 0) And skip Then
+                    If (InStr(List_of_locators(j).You_Locator, TextBox2.Text, CompareMethod.Text) > 0) And country_ok Then
                         ListView1.Items.Add(List_of_locators(j).Callsign)
                         Dim x = ListView1.Items.Count - 1
                         ListView1.Items(x).SubItems.Add(List_of_locators(j).You_Locator)
@@ -201,12 +196,12 @@ Public Class frm_hist
         ' selection is overwritten.
         Dim temp_znak As String = e.KeyChar
         temp_znak = temp_znak.ToUpper
-        Dim skip As Boolean
+        Dim allowed As Boolean
         Dim limit_2_3 As Boolean = False
-        If Asc(e.KeyChar) <> 8 Then
+        If e.KeyChar <> vbBack Then
             Dim temp_string As String = TextBox2.Text & e.KeyChar
             temp_string = temp_string.ToUpper
-            ' Past 6 characters skip stays False, so a seventh character is rejected.
+            ' Past 6 characters allowed stays False, so a seventh character is rejected.
             If temp_string.Length <= 6 Then
                 Dim i As Integer
                 For i = 0 To temp_string.Length - 1
@@ -214,30 +209,30 @@ Public Class frm_hist
                     Select Case i
                         Case 0, 1
                             If temp_string.Length <= 2 Then
-                                If temp_zn >= "A" And temp_zn <= "Z" Then skip = True Else skip = False
+                                If temp_zn >= "A" And temp_zn <= "Z" Then allowed = True Else allowed = False
                             Else
                                 If temp_zn >= "A" And temp_zn <= "R" Then
-                                    skip = True
+                                    allowed = True
                                     limit_2_3 = True
                                 Else
-                                    skip = False
+                                    allowed = False
                                 End If
                             End If
                         Case 2, 3
                             If limit_2_3 = True Then
-                                If temp_zn >= "0" And temp_zn <= "9" Then skip = True Else skip = False
+                                If temp_zn >= "0" And temp_zn <= "9" Then allowed = True Else allowed = False
                             End If
                         Case 4, 5
                             If limit_2_3 = True Then
-                                If temp_zn >= "A" And temp_zn <= "X" Then skip = True Else skip = False
+                                If temp_zn >= "A" And temp_zn <= "X" Then allowed = True Else allowed = False
                             End If
                     End Select
                     ' One position that fails rejects the whole text.
-                    If skip = False Then Exit For
+                    If allowed = False Then Exit For
                 Next
             End If
 
-            If skip = False Then
+            If allowed = False Then
                 ' Enter and space are let through here. Space is dealt with below.
                 If e.KeyChar <> vbCr And e.KeyChar <> " " Then e.KeyChar = Chr(3)
             End If
