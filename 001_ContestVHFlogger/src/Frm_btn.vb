@@ -99,7 +99,7 @@ Public Class Frm_btn
             Exit Function
         Else
             If CW_tlacidlo.Tag.length > 1 Then
-                udaj = CW_tlacidlo.Tag(0) & Chr(9) & CW_tlacidlo.Tag(1)
+                udaj = CW_tlacidlo.Tag(0) & vbTab & CW_tlacidlo.Tag(1)
                 If Frm_main.RadioButton4.Checked Then
                     CW_tlacidlo.Text = CW_tlacidlo.Tag(0)
                     If CW_tlacidlo.Text <> "" Then
@@ -113,7 +113,7 @@ Public Class Frm_btn
                 ' A four-field tag is padded with two "False" flags, so the line gets six
                 ' tab-separated fields. For example, {"CQ", "CQ <MYCALL>", "", ""} is written as
                 ' CQ, CQ <MYCALL>, empty, empty, False, False.
-                udaj = udaj & Chr(9) & CW_tlacidlo.Tag(2) & Chr(9) & CW_tlacidlo.Tag(3) & Chr(9) & "False" & Chr(9) & "False"
+                udaj = udaj & vbTab & CW_tlacidlo.Tag(2) & vbTab & CW_tlacidlo.Tag(3) & vbTab & "False" & vbTab & "False"
                 If Not Frm_main.RadioButton4.Checked Then
                     CW_tlacidlo.Text = CW_tlacidlo.Tag(2)
                     If CW_tlacidlo.Text <> "" Then
@@ -123,7 +123,7 @@ Public Class Frm_btn
                 End If
             End If
             If CW_tlacidlo.Tag.length = 6 Then
-                udaj = udaj & Chr(9) & CW_tlacidlo.Tag(2) & Chr(9) & CW_tlacidlo.Tag(3) & Chr(9) & CW_tlacidlo.Tag(4) & Chr(9) & CW_tlacidlo.Tag(5)
+                udaj = udaj & vbTab & CW_tlacidlo.Tag(2) & vbTab & CW_tlacidlo.Tag(3) & vbTab & CW_tlacidlo.Tag(4) & vbTab & CW_tlacidlo.Tag(5)
                 If Not Frm_main.RadioButton4.Checked Then
                     CW_tlacidlo.Text = CW_tlacidlo.Tag(2)
                     If CW_tlacidlo.Text <> "" Then

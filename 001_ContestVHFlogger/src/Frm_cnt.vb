@@ -199,7 +199,7 @@ Public Class Frm_cnt
             While Not EOF(file)
 
                 Dim parametre_datum As String = LineInput(file)
-                Dim parameters() As String = parametre_datum.Split(Chr(9))
+                Dim parameters() As String = parametre_datum.Split(vbTab)
 
                 If Not IsNothing(parameters) Then
                     If parameters.Length = 2 Then
@@ -515,7 +515,7 @@ Public Class Frm_cnt
                 dal_zaznam_output = LineInput(subor)
 
 
-                parametre_zaznam_output_Array = dal_zaznam_output.Split(Chr(9))
+                parametre_zaznam_output_Array = dal_zaznam_output.Split(vbTab)
 
 
                 ' line is -1 on the first line, so the first line of the file is never treated as
@@ -569,7 +569,7 @@ Public Class Frm_cnt
 
                 Dim dal_zaznam_output As String = LineInput(subor)
 
-                Dim parametre_zaznam_output_Array() As String = dal_zaznam_output.Split(Chr(9))
+                Dim parametre_zaznam_output_Array() As String = dal_zaznam_output.Split(vbTab)
                 ' Only rows with exactly 8 fields name a recording.
                 If Not IsNothing(parametre_zaznam_output_Array) And parametre_zaznam_output_Array.Length = 8 Then
                     Dim adresar_s_logmi_sub As String = pracovny_adresar + "\Contest_files"
