@@ -58,8 +58,6 @@ Public Class Frm_cnt
 
                 For i As Integer = 0 To subory_s_logmi.Count - 1
 
-                    Dim parent As String = My.Computer.FileSystem.GetParentPath(subory_s_logmi(i))
-
                     ' Only names starting with "cnt" in any case are logs; the "tmp" files in the
                     ' same folder are skipped.
                     If Mid(My.Computer.FileSystem.GetName(subory_s_logmi(i)), 1, 3).ToLower = "cnt" Then
@@ -295,8 +293,6 @@ Public Class Frm_cnt
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
 
         Dim odpoved As Integer = 0
-        Dim nazov_suboru As String = ""
-        Dim adresar_s_logmi As String = pracovny_adresar + "\Contest_files"
         odpoved = MsgBox(vyrazy(128), MsgBoxStyle.Question + MsgBoxStyle.OkCancel, vyrazy(103))
         If odpoved = MsgBoxResult.Cancel Then Exit Sub
 
@@ -492,10 +488,6 @@ Public Class Frm_cnt
     ''' </summary>
     Private Sub Vymazat_subor(ByVal nazov_suboru As String, ByRef vymazane As Boolean)
 
-        Dim jitko_prvy_zaznam As Boolean = False
-        Dim last_locator As String = ""
-        Dim riadok_cislo As Integer = -1
-
         If nazov_suboru = "" Then Exit Sub
 
         If File.Exists(nazov_suboru) Then
@@ -507,7 +499,6 @@ Public Class Frm_cnt
             Dim parametre_zaznam_output_Array() As String
             velky_stvorec = Nothing
             DXCC_code = Nothing
-            Dim riadok As Integer = -1
             FileOpen(subor, nazov_suboru, OpenMode.Input, OpenAccess.Read)
 
 
@@ -550,9 +541,9 @@ Public Class Frm_cnt
     Private Sub Vymazat_temp_subor(ByVal nazov_suboru As String)
 
         Dim adresar_s_hlasmi As String = pracovny_adresar + "\Voice_files"
-        Dim adresar_s_logmi As String = ""
+        Dim adresar_dna As String = ""
         Dim kontrol_data As String
-        Dim kontrol_time As String
+        Dim datum_v_nazve As String
         Dim time As String
 
 
@@ -572,22 +563,21 @@ Public Class Frm_cnt
                 Dim parametre_zaznam_output_Array() As String = dal_zaznam_output.Split(vbTab)
                 ' Only rows with exactly 8 fields name a recording.
                 If Not IsNothing(parametre_zaznam_output_Array) And parametre_zaznam_output_Array.Length = 8 Then
-                    Dim adresar_s_logmi_sub As String = pracovny_adresar + "\Contest_files"
 
                     ' From a "dd.mm.yyyy" date, the folder name is yyMMdd, using the last two
                     ' digits of the year.
                     kontrol_data = Mid(parametre_zaznam_output_Array(0), 9, 2) & Mid(parametre_zaznam_output_Array(0), 4, 2) & Mid(parametre_zaznam_output_Array(0), 1, 2)
                     ' The file-name part is yyyyMMdd.
-                    kontrol_time = Mid(parametre_zaznam_output_Array(0), 7, 4) & Mid(parametre_zaznam_output_Array(0), 4, 2) & Mid(parametre_zaznam_output_Array(0), 1, 2)
+                    datum_v_nazve = Mid(parametre_zaznam_output_Array(0), 7, 4) & Mid(parametre_zaznam_output_Array(0), 4, 2) & Mid(parametre_zaznam_output_Array(0), 1, 2)
 
-                    adresar_s_logmi = adresar_s_hlasmi & "\" & kontrol_data
+                    adresar_dna = adresar_s_hlasmi & "\" & kontrol_data
                     time = Replace(parametre_zaznam_output_Array(1), ":", "")
-                    If System.IO.Directory.Exists(adresar_s_logmi) Then
+                    If System.IO.Directory.Exists(adresar_dna) Then
 
 
                         ' Recordings are named "temp" + yyyyMMdd + the time without colons +
                         ' ".wav".
-                        Dim nazov_suboru_sub As String = adresar_s_logmi & "\temp" & kontrol_time & time & ".wav"
+                        Dim nazov_suboru_sub As String = adresar_dna & "\temp" & datum_v_nazve & time & ".wav"
 
                         If File.Exists(nazov_suboru_sub) Then
 
@@ -603,11 +593,11 @@ Public Class Frm_cnt
             FileClose(subor)
             ' Only the last folder visited in the loop is checked, and none when no row names one.
             ' Directory.Delete without recursion needs an empty folder.
-            If System.IO.Directory.Exists(adresar_s_logmi) Then
+            If System.IO.Directory.Exists(adresar_dna) Then
 
-                Dim p() As String = System.IO.Directory.GetFiles(adresar_s_logmi)
+                Dim p() As String = System.IO.Directory.GetFiles(adresar_dna)
                 If p.Length = 0 Then
-                    System.IO.Directory.Delete(adresar_s_logmi)
+                    System.IO.Directory.Delete(adresar_dna)
                 End If
             End If
 
@@ -627,7 +617,6 @@ Public Class Frm_cnt
         Dim odpoved As Integer = 0
 
         Dim nazov_suboru As String = ""
-        Dim adresar_s_logmi As String = pracovny_adresar + "\Contest_files"
 
         If ListView1.SelectedItems.Count = 0 Then
             odpoved = MsgBox(vyrazy(124), MsgBoxStyle.Exclamation, vyrazy(103))
