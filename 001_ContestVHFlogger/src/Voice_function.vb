@@ -1,6 +1,5 @@
 Imports System.IO
 Module Voice_function
-    Private Property hlavicka1 As String
     'Odignuje wav hlavicku
     Sub join_wav_files(ByVal files() As String, ByVal final_file As String, ByRef Log_result As Boolean, ByVal cas_dlzka As Integer)
 
@@ -30,7 +29,7 @@ Module Voice_function
             FileGet(subor, prijate_data)
             ' One non-RIFF file aborts the whole join. Data already gathered is dropped and
             ' nothing is written.
-            If Strings.Mid(prijate_data, 1, 4) = "RIFF" = False Then
+            If Strings.Mid(prijate_data, 1, 4) <> "RIFF" Then
                 FileClose(subor)
                 Log_result = False
                 Frm_main.ListBox3.Items.Add(Strings.Mid(prijate_data, 1, 4))
@@ -65,7 +64,6 @@ Module Voice_function
         If wav_hlavicka.Length = 44 Then
             frm_tst.TextBox1.Text = frm_tst.TextBox1.Text & Now.ToUniversalTime.ToString() & " " & wav_hlavicka.Length.ToString() & ":" & files.Count.ToString() & vbCrLf
             For index = 0 To 43
-                Dim zmena As Boolean = True
                 Select Case index
                     Case 4
                         wav_hlavicka(index) = Byte_dlzky_celkovy_subor(0)
@@ -86,8 +84,6 @@ Module Voice_function
 
                     Case 43
                         wav_hlavicka(index) = Byte_dlzky_data_subor(3)
-                    Case Else
-                        zmena = False
                 End Select
             Next
             hlavicka = System.Text.Encoding.Default.GetString(wav_hlavicka)
@@ -123,11 +119,8 @@ Module Voice_function
         End If
     End Function
     Function Dec_new(ByVal hexnumber As String) As Integer
-        Dim decnumber As Integer
-
         ' The "&H" prefix makes Val read the text as hexadecimal.
-        decnumber = Val("&H" & hexnumber)
-        Return decnumber
+        Return Val("&H" & hexnumber)
     End Function
     ''' <summary>
     ''' Converts one or two hex digits, using indexes 1 and 2 only. Only uppercase A-F is handled,
@@ -204,11 +197,10 @@ Module Voice_function
     ''' Codes above 255 give more digits, which breaks the pairing Prevod_chr relies on.
     ''' </summary>
     Function Prevod_hexa(ByVal prij_data As String) As String
-        Dim premenna_string As String = "00"
+        Dim premenna_string As String = ""
         Dim tmp As String
         Dim cyklus As Integer
 
-        premenna_string = ""
         For cyklus = 1 To Len(prij_data)
             tmp = Hex(Asc(Mid(prij_data, cyklus, 1)))
             If Len(tmp) = 1 Then tmp = "0" & tmp
