@@ -6,18 +6,18 @@ Public Class frm_tst
     End Sub
 
     Private Sub TextBox22_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox22.KeyPress
-        Dim final(0 To 1) As String
+        Dim texty(0 To 1) As String
 
 
         If TextBox22.Text.Length > 0 Then
 
             If e.KeyChar = ChrW(Keys.Enter) Then
 
-                final(0) = "TEST"
-                final(1) = TextBox22.Text
+                texty(0) = "TEST"
+                texty(1) = TextBox22.Text
 
                 If TextBox22.Text.Length > 0 Then
-                    Frm_main.Spusti_morse_kod(final, My.Settings.Paris_speed)
+                    Frm_main.Spusti_morse_kod(texty, My.Settings.Paris_speed)
                     TextBox22.Text = ""
                 End If
 
@@ -33,11 +33,10 @@ Public Class frm_tst
 
     Private Sub TextBox23_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox23.KeyPress
         Dim s As String = e.KeyChar, final_result As Boolean = True, data_length As Integer, bytes() As Byte, count As Integer
-        Dim vysledok0, vysledok1 As String, next_data As String = ""
+        Dim hexa_text, znaky As String, next_data As String = ""
         ' Typed letters are upper-cased before the filter below, so lowercase hex digits are
         ' accepted.
         e.KeyChar = s.ToUpper
-        Dim key As Integer = Asc(e.KeyChar)
         ' Backspace returns before the filter so it still deletes.
         If Asc(s) = Keys.Back Then Exit Sub
 
@@ -51,9 +50,9 @@ Public Class frm_tst
             ' Assigning the division to an Integer rounds it, so an odd length never doubles back.
             ' For example, 7 characters gives 3.5, which rounds to 4, and 8 ≠ 7, so the input is
             ' rejected.
-            Dim tt As Integer = TextBox23.TextLength / 2
+            Dim pocet_bajtov As Integer = TextBox23.TextLength / 2
 
-            If tt * 2 <> TextBox23.TextLength Then final_result = False
+            If pocet_bajtov * 2 <> TextBox23.TextLength Then final_result = False
 
             If final_result = False Then
                 MsgBox("Zadajte kompletné údaje pre hexa dáta !", MsgBoxStyle.Exclamation)
@@ -63,18 +62,18 @@ Public Class frm_tst
                 If Frm_main.Is_open_port(Frm_main.SerialPort2) = True Then
 
 
-                    vysledok0 = TextBox23.Text
-                    vysledok1 = Prevod_chr(vysledok0)
+                    hexa_text = TextBox23.Text
+                    znaky = Prevod_chr(hexa_text)
 
-                    data_length = Len(vysledok1)
+                    data_length = Len(znaky)
                     count = 1
                     ReDim bytes(0 To data_length - 1)
 
                     Do While (count <= data_length)
-                        bytes(count - 1) = CByte(Asc(Mid$(vysledok1, count, 1)))
+                        bytes(count - 1) = CByte(Asc(Mid$(znaky, count, 1)))
                         ' Byte n is logged as the two characters at positions 2n-1 and 2n of the
                         ' typed text. For example, byte 3 of "FEFE00" is logged as "00".
-                        next_data += Mid$(vysledok0, (count * 2) - 1, 2)
+                        next_data += Mid$(hexa_text, (count * 2) - 1, 2)
                         If count < data_length Then next_data += " "
                         count += 1
                     Loop
