@@ -8,7 +8,6 @@ Imports System.Windows.Forms
 
 Module sound_function
 
-    Private J As Integer = 1
     Private lSamples, lRet As Integer, lBits As Integer, lChannels As Integer
     Private iBlockAlign As Short, lBytesPerSec As Integer
     Private record_log As Boolean
@@ -221,16 +220,11 @@ err_handler:
         On Error GoTo err_handler
 
         Dim ret As Integer
-        Dim Cmd As Boolean
-        Dim Retval As String
 
         ' With no file name, execution falls into err_handler, which throws.
         If FName = vbNullString Then
 
         Else
-
-
-            Retval = Space(128)
 
             ' In the Idle state neither branch runs, but True is still returned.
             If xState = MyState.Paused Then
@@ -250,8 +244,6 @@ err_handler:
         End If
 
 err_handler:
-        Cmd = False
-
         Throw New ArgumentException("File Name Not Specified.")
 
     End Function
@@ -518,7 +510,7 @@ err_handler:
         If textNumber(2) = "" Then decNumber(2) = -1
 
         If decNumber(2) >= 0 Then
-            Return CInt((decNumber(1) * 16) + decNumber(2))
+            Return decNumber(1) * 16 + decNumber(2)
         Else
             Return decNumber(1)
         End If
